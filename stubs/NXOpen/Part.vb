@@ -72,7 +72,7 @@ Public Class PartCollection
     End Function
 
     Private Function Load(ByVal fileName As String, ByVal loadStatus As PartLoadStatus) As Part
-        Dim thePart As New Part With {.FullPath = fileName, .Name = Path.GetFileNameWithoutExtension(fileName)}
+        Dim thePart As New Part With {.FullPath = fileName}
         Dim components As New List(Of String)
         For Each line In File.ReadAllLines(fileName)
             Dim words = line.Trim.Split(New Char() {" "c}, 2)
