@@ -62,7 +62,7 @@ Public Class PrintPDFBuilder
     Public Property ImageResolution As Integer
     Public Property Watermark As String
     Public Property Filename As String
-    Public Property SourceBuilder As New SourceBuilder
+    Public ReadOnly Property SourceBuilder As New SourceBuilder
 
     Friend Sub New(ByVal thePart As Part)
         Me.thePart = thePart
@@ -80,7 +80,7 @@ Public Class PrintPDFBuilder
     End Function
 
     Public Sub Destroy()
-        SourceBuilder = Nothing
+        SourceBuilder.SetSheets({})
     End Sub
 
     Private Shared Function Pdf(ByVal lines As List(Of String)) As Byte()
