@@ -83,8 +83,8 @@ Public Class nx_create_pdf
 
             For Each partFile In PartsToProcess
                 Dim resp As Integer = open_part_file(partFile)
-                ' open_part_file returns how many parts failed to load, so only 0 means the part
-                ' and everything it references loaded.
+                ' open_part_file returns how many parts failed to load, or -1 when the file cannot be
+                ' opened, so only 0 means the part and everything it references loaded.
                 If resp > 0 Then
                     lst_log.Items.Add("Failed to open " + partFile)
                 ElseIf resp = -1 Then
@@ -126,7 +126,13 @@ Public Class nx_create_pdf
         Dim status As Integer
         Dim errMsg As String = Nothing
 
-        openFile = sess.Parts.OpenBaseDisplay(fileName, openStatus)
+        Try
+            openFile = sess.Parts.OpenBaseDisplay(fileName, openStatus)
+        Catch
+            ' A file that is not a part, or cannot be read, gives -1 and the run goes on.
+            open_part_file = -1
+            Exit Function
+        End Try
         ' Each part that failed to load is logged with its status code and the message NX gives
         ' for it.
         If openStatus.NumberUnloadedParts >= 1 Then
@@ -146,6 +152,7 @@ Public Class nx_create_pdf
 
         ' Zero means success, and the caller relies on that.
         open_part_file = openStatus.NumberUnloadedParts
+        openStatus.Dispose()
 
     End Function
 
@@ -178,7 +185,7 @@ Public Class nx_create_pdf
                 sess.Parts.Work.DraftingViews.UpdateViews( _
                         DraftingViewCollection.ViewUpdateOption.All, theSheet)
                 '--------------------------------------------------------------------------------
-                Dim pdfBuilder1 As PrintPDFBuilder
+                Dim pdfBuilder1 As PrintPDFBuilder = Nothing
 
                 Dim filePath As String
                 Dim theObject As NXObject
@@ -218,12 +225,14 @@ Public Class nx_create_pdf
 
                     lst_log.Items.Add("  " & filePath & " created")
 
-                    pdfBuilder1.Destroy()
-
                 Catch ex As Exception
 
                     ' A failed sheet is logged, and the loop goes on to the next sheet.
                     lst_log.Items.Add("  " & "No PDF created from " & theSheet.Name)
+
+                Finally
+
+                    If pdfBuilder1 IsNot Nothing Then pdfBuilder1.Destroy()
 
                 End Try
 

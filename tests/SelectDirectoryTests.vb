@@ -58,12 +58,14 @@ Public Class SelectDirectoryTests
     End Sub
 
     <Test>
-    Public Sub FileThatIsNotAPartEndsTheRun()
+    Public Sub FileThatIsNotAPartIsLoggedAndTheRunGoesOn()
         WritePart("notes.prt", "sheet SH1", "revision B")
+        WritePart("cart.prt", "sheet C", "component notes.prt")
         WritePart("sub/plate.prt", "sheet A")
         Dim log = SelectDirectory(True)
-        Assert.That(log, Has.Some.Contains("InvalidDataException"))
-        Assert.That(Directory.GetFiles(folder, "*.pdf", SearchOption.AllDirectories), [Is].Empty)
+        Assert.That(log, Has.Member("cannot open " & Path.Combine(folder, "notes.prt")).And.Member("cannot open " & Path.Combine(folder, "cart.prt")))
+        Assert.That(Directory.GetFiles(folder, "*.pdf", SearchOption.AllDirectories), [Is].EqualTo({Path.Combine(folder, "sub", "plate-A.pdf")}))
+        Assert.That(NXOpen.UF.UFSession.GetUFSession.Part.AskNumParts, [Is].EqualTo(0))
     End Sub
 
     Private Sub WritePart(ByVal name As String, ByVal ParamArray lines As String())

@@ -44,6 +44,11 @@ Public Class PartLoadStatus
         Return Codes(index)
     End Function
 
+    ''' <summary>Releases the status: its codes are gone after this.</summary>
+    Public Sub Dispose()
+        Codes.Clear()
+    End Sub
+
 End Class
 
 Public Class PartCollection
