@@ -207,12 +207,9 @@ Public Class nx_create_pdf
                     pdfBuilder1.Watermark = ""
 
                     ' Only one sheet is given to each builder, so every sheet gets its own file.
-                    Dim objects1(0) As NXObject
-                    objects1(0) = theSheet
-
-                    Dim objects2() As NXObject
-                    objects2 = objects1
-                    pdfBuilder1.SourceBuilder.SetSheets(objects2)
+                    Dim sheets(0) As NXObject
+                    sheets(0) = theSheet
+                    pdfBuilder1.SourceBuilder.SetSheets(sheets)
 
                     ' For example, C:\parts\bracket.prt with sheet SH1 gives
                     ' C:\parts\bracket-SH1.pdf.
