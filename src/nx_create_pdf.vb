@@ -121,13 +121,12 @@ Public Class nx_create_pdf
         '-- Function will open specified file name and return as new workpart
         '------------------------------------------------------------------------
 
-        Dim openFile As BasePart = Nothing
         Dim openStatus As PartLoadStatus = Nothing
         Dim status As Integer
         Dim errMsg As String = Nothing
 
         Try
-            openFile = sess.Parts.OpenBaseDisplay(fileName, openStatus)
+            sess.Parts.OpenBaseDisplay(fileName, openStatus)
         Catch
             ' A file that is not a part, or cannot be read, gives -1 and the run goes on.
             open_part_file = -1
@@ -188,7 +187,6 @@ Public Class nx_create_pdf
                 Dim pdfBuilder1 As PrintPDFBuilder = Nothing
 
                 Dim filePath As String
-                Dim theObject As NXObject
 
                 Try
                     pdfBuilder1 = thePart.PlotManager.CreatePrintPdfbuilder
@@ -218,7 +216,7 @@ Public Class nx_create_pdf
                         theSheet.Name & ".pdf"
                     pdfBuilder1.Filename = filePath
 
-                    theObject = pdfBuilder1.Commit
+                    pdfBuilder1.Commit()
 
                     lst_log.Items.Add("  " & filePath & " created")
 
