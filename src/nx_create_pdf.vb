@@ -192,7 +192,7 @@ Public Class nx_create_pdf
                     pdfBuilder1 = thePart.PlotManager.CreatePrintPdfbuilder
 
                     ' The scale control allows 0.01 and up in steps of 0.1, with 1 as the default.
-                    pdfBuilder1.Scale = Convert.ToDouble(num_scale.Value)
+                    pdfBuilder1.Scale = num_scale.Value
                     pdfBuilder1.Action = PrintPDFBuilder.ActionOption.ImmediatelyAndPrintCommand
                     pdfBuilder1.Colors = PrintPDFBuilder.Color.BlackOnWhite
                     pdfBuilder1.Widths = PrintPDFBuilder.Width.Narrow
